@@ -203,7 +203,7 @@ Public Class Settings
             DriveLetterSetup.Show()
             Me.Close()
         Else
-            sww.Show()
+            StartupToggleForm.Show()
         End If
     End Sub
 
