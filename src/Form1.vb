@@ -312,9 +312,8 @@ Public Class Form1
                     MsgBox("Please close Discord to clear the cache.")
                 Else
                     If My.Settings.Letter = String.Empty Then
-                        ' Releases the preview before deleting. If no image is shown, this throws,
-                        ' the Catch reports it, and nothing is deleted for this build.
-                        image.Image.Dispose()
+                        ' Releases the preview before deleting.
+                        image.Image = Nothing
                         Dim user As String = System.Windows.Forms.SystemInformation.UserName
                         Dim path As String = My.Settings.Letter & "/Users/" & user & "/AppData/Roaming/Discord/"
                         Directory.Delete(path & "Cache", True)
@@ -322,7 +321,7 @@ Public Class Form1
                         refreshlist()
                         MsgBox("Cleared the cache of Discord Stable.")
                     Else
-                        image.Image.Dispose()
+                        image.Image = Nothing
                         Dim user As String = System.Windows.Forms.SystemInformation.UserName
                         Dim path As String = My.Settings.Letter & ":/Users/" & user & "/AppData/Roaming/Discord/"
 
@@ -345,7 +344,7 @@ Public Class Form1
                     MsgBox("Please close Discord PTB to clear the cache.")
                 Else
                     If My.Settings.Letter = String.Empty Then
-                        image.Image.Dispose()
+                        image.Image = Nothing
                         Dim user As String = System.Windows.Forms.SystemInformation.UserName
                         Dim path As String = My.Settings.Letter & "/Users/" & user & "/AppData/Roaming/discordptb/"
                         Directory.Delete(path & "Cache", True)
@@ -353,7 +352,7 @@ Public Class Form1
                         refreshlist()
                         MsgBox("Cleared the cache of Discord Public Test Build.")
                     Else
-                        image.Image.Dispose()
+                        image.Image = Nothing
                         Dim user As String = System.Windows.Forms.SystemInformation.UserName
                         Dim path As String = My.Settings.Letter & ":/Users/" & user & "/AppData/Roaming/discordptb/"
                         Directory.Delete(path & "Cache", True)
@@ -377,7 +376,7 @@ Public Class Form1
 
 
                     If My.Settings.Letter = String.Empty Then
-                        image.Image.Dispose()
+                        image.Image = Nothing
                         Dim user As String = System.Windows.Forms.SystemInformation.UserName
                         Dim path As String = My.Settings.Letter & "/Users/" & user & "/AppData/Roaming/discordcanary/"
                         Directory.Delete(path & "Cache", True)
@@ -385,7 +384,7 @@ Public Class Form1
                         refreshlist()
                         MsgBox("Cleared the cache of Discord Canary.")
                     Else
-                        image.Image.Dispose()
+                        image.Image = Nothing
                         Dim user As String = System.Windows.Forms.SystemInformation.UserName
                         Dim path As String = My.Settings.Letter & ":/Users/" & user & "/AppData/Roaming/discordcanary/"
                         Directory.Delete(path & "Cache", True)

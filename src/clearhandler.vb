@@ -22,7 +22,7 @@ Public Class clearhandler
 
 
                     If My.Settings.Letter = String.Empty Then
-                        Form1.image.Image.Dispose()
+                        Form1.image.Image = Nothing
                         Dim usernamecurrent As String
                         usernamecurrent = SystemInformation.UserName
                         Dim discordpath As String
@@ -69,7 +69,7 @@ Public Class clearhandler
                     End If
                 Else
                     If My.Settings.Letter = String.Empty Then
-                        Form1.image.Image.Dispose()
+                        Form1.image.Image = Nothing
                         Dim usernamecurrent As String
                         usernamecurrent = SystemInformation.UserName
                         Dim discordpath As String
@@ -118,7 +118,7 @@ Public Class clearhandler
                     End If
                 Else
                     If My.Settings.Letter = String.Empty Then
-                        Form1.image.Image.Dispose()
+                        Form1.image.Image = Nothing
                         Dim usernamecurrent As String
                         usernamecurrent = SystemInformation.UserName
                         Dim discordpath As String
