@@ -11,11 +11,12 @@ Public Class MainWindowTests
     End Function
 
     <Fact>
-    Public Sub PreviewShowsAnImageAndBlanksOrReportsAnEntryThatIsNone()
+    Public Sub PreviewShowsAnImageAndReportsAnEntryThatIsNone()
         Assert.Empty(Shown())
         Assert.NotNull(Form1.image.Image)
         Dim texts = Answer(Sub() Form1.ListBox1.SelectedItem = "data_0")
-        Assert.True(Form1.image.Image Is Nothing OrElse texts.Count = 1, String.Join("|", texts))
+        ' Mono's loader gives no "Parameter is not valid." for such data, so its message is shown.
+        Assert.Equal({"Not enough memory to complete operation [GDI+ status: OutOfMemory]"}, texts)
     End Sub
 
     <Fact>
@@ -79,10 +80,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ClearCacheIsRefusedWhileTheBuildRuns()
         Shown()
-        Dim discord = Path.Combine(Path.GetTempPath(), "Discord")
-        File.Copy("/bin/sleep", discord, True)
-        Using running = Process.Start(discord, "30")
-            Threading.Thread.Sleep(300)
+        Using running = RunningDiscord()
             Try
                 Assert.Equal({"Please close Discord to clear the cache."}, Answer(Sub() Form1.ToolStripButton3.PerformClick()))
             Finally

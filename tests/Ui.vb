@@ -9,6 +9,8 @@ Namespace DiscordCacheViewer.Tests
 ''' </summary>
 Public Module Ui
     Public ReadOnly Roaming As String = "/Users/" & Environment.UserName & "/AppData/Roaming/"
+    ''' <summary>This assembly where it was built (the test host runs a shadow copy).</summary>
+    Public ReadOnly TestsExe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tests.exe")
 
     ''' <summary>Settings at their defaults, the drive set up with no letter, and a sample cache:
     ''' stable holds img1 (an image) and data_0 (text), PTB ptb_0, Canary canary_0.</summary>
@@ -21,7 +23,7 @@ Public Module Ui
             If Directory.Exists(Roaming & build) Then Directory.Delete(Roaming & build, True)
             Directory.CreateDirectory(Roaming & build & "/Cache")
         Next
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "blank.png"), Roaming & "Discord/Cache/img1")
+        File.Copy(Path.Combine(Path.GetDirectoryName(TestsExe), "blank.png"), Roaming & "Discord/Cache/img1")
         File.WriteAllText(Roaming & "Discord/Cache/data_0", "text")
         File.WriteAllText(Roaming & "discordptb/Cache/ptb_0", "text")
         File.WriteAllText(Roaming & "discordcanary/Cache/canary_0", "text")
@@ -41,6 +43,7 @@ Public Module Ui
                 For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
                     Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
                     seen.Add(CStr(box.GetType().GetField("msgbox_text", flags).GetValue(box)))
+                    Console.WriteLine(seen.Last())
                     Dim reply = If(seen.Count <= replies.Length, replies(seen.Count - 1), "OK")
                     Dim buttons = CType(box.GetType().GetField("buttons", flags).GetValue(box), Button())
                     buttons.First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = reply).PerformClick()
@@ -53,6 +56,45 @@ Public Module Ui
             timer.Dispose()
         End Try
         Return seen
+    End Function
+
+    ''' <summary>Makes folder the working directory with a drive Q in it, as Mono reads "Q:\..."
+    ''' and "Q:/...": Q:/Users/(user)/AppData/Roaming/Discord/Cache holds data_0, and Q:/users
+    ''' links to Q:/Users. With windows, a folder named "Q:\Windows\System32\" is there too.</summary>
+    Public Function DriveQ(windows As Boolean) As String
+        Dim folder = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder & "/Q:/Users/" & Environment.UserName & "/AppData/Roaming/Discord/Cache")
+        File.WriteAllText(folder & "/Q:/Users/" & Environment.UserName & "/AppData/Roaming/Discord/Cache/data_0", "text")
+        Process.Start("ln", "-s Users """ & folder & "/Q:/users""").WaitForExit()
+        Environment.CurrentDirectory = folder
+        If windows Then Process.Start("mkdir", "-p 'Q:\Windows\System32\'").WaitForExit()
+        Return folder
+    End Function
+
+    ''' <summary>Runs job of Jobs as a process of its own, with HOME at Home(job), new, and
+    ''' returns what it printed.</summary>
+    Public Function RunJob(job As String) As String
+        Dim start As New ProcessStartInfo("mono", """" & TestsExe & """ " & job) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        start.EnvironmentVariables("HOME") = Home(job)
+        If Directory.Exists(Home(job)) Then Directory.Delete(Home(job), True)
+        Directory.CreateDirectory(Home(job) & "/Desktop")
+        Using running = Process.Start(start)
+            Dim output = running.StandardOutput.ReadToEnd()
+            running.WaitForExit()
+            Return output
+        End Using
+    End Function
+
+    Public Function Home(job As String) As String
+        Return Path.Combine(Path.GetTempPath(), "home-" & job)
+    End Function
+
+    ''' <summary>Starts a process named Discord, as the stable build's.</summary>
+    Public Function RunningDiscord() As Process
+        Dim discord = Path.Combine(Path.GetTempPath(), "Discord")
+        File.Copy("/bin/sleep", discord, True)
+        RunningDiscord = Process.Start(discord, "30")
+        Threading.Thread.Sleep(300)
     End Function
 
     ''' <summary>The names Form1's list shows.</summary>

@@ -1,0 +1,36 @@
+Namespace DiscordCacheViewer.Tests
+''' <summary>Jobs that end the program, each run as a process of its own (Jobs).</summary>
+Public Class ProcessJobTests
+    <Theory>
+    <InlineData("exit", "")>
+    <InlineData("drive-setup-closed", "This step of setup is required. Exiting. To setup later, just launch DiscordCacheViewer.")>
+    <InlineData("tray-exit", "")>
+    Public Sub TheJobEndsTheProgram(job As String, said As String)
+        Dim output = RunJob(job)
+        Assert.Equal("shown" & vbLf & If(said = "", "", said & vbLf), output)
+    End Sub
+
+    <Fact>
+    Public Sub StartWithWindowsCopiesTheProgramToStartupAndBackOnTheNextStart()
+        Dim startup = "/discordcacheviewer.exe", marker = Path.Combine(Path.GetTempPath(), "dcvdoremstart")
+        File.Delete(startup)
+        ' The copy that each job starts prints to the same output, and "still running" is never said.
+        Dim output = RunJob("start-with-windows")
+        Assert.StartsWith("shown" & vbLf & "Discord Cache Viewer will now start with Windows." & vbLf & "Discord Cache Viewer will now restart to complete this operation." & vbLf, output)
+        Assert.DoesNotContain("still running", output)
+        Assert.Equal(File.ReadAllBytes(TestsExe), File.ReadAllBytes(startup))
+        Sample()
+        StartupToggleForm.Show()
+        Assert.Equal({"Already a startup program."}, Answer(Sub() StartupToggleForm.Button1.PerformClick()))
+        output = RunJob("stop-starting-with-windows")
+        Assert.StartsWith("shown" & vbLf & "Saved program to your desktop" & vbLf & "Discord Cache Viewer will restart to finish." & vbLf, output)
+        Assert.DoesNotContain("still running", output)
+        Assert.True(File.Exists(Home("stop-starting-with-windows") & "/Desktop/discordcacheviewer.exe"))
+        Assert.True(File.Exists(marker))
+        Answer(Sub() Form1.Show())
+        Assert.False(File.Exists(startup))
+        Assert.False(File.Exists(marker))
+        Assert.Equal({"No action taken, Discord Cache Viewer is not a startup program"}, Answer(Sub() StartupToggleForm.Button2.PerformClick()))
+    End Sub
+End Class
+End Namespace
