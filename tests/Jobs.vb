@@ -23,6 +23,15 @@ Public Module Jobs
                 Settings.Show()
                 Settings.Button4.PerformClick()
                 Answer(Sub() If args(0) = "start-with-windows" Then StartupToggleForm.Button1.PerformClick() Else StartupToggleForm.Button2.PerformClick())
+            Case "update-download"
+                My.Settings.Letter = "Q"
+                Answer(Sub() Form1.ToolStripButton6.PerformClick())
+                updater.Button3.PerformClick()
+                Answer(Sub() updater.Button2.PerformClick())
+            Case "popup-download"
+                My.Settings.Letter = "Q"
+                updatepopupcheck.Show()
+                Answer(Sub() updatepopupcheck.Button1.PerformClick())
         End Select
         Console.WriteLine("still running")
     End Sub

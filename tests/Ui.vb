@@ -74,15 +74,19 @@ Public Module Ui
     ''' <summary>Runs job of Jobs as a process of its own, with HOME at Home(job), new, and
     ''' returns what it printed.</summary>
     Public Function RunJob(job As String) As String
-        Dim start As New ProcessStartInfo("mono", """" & TestsExe & """ " & job) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        start.EnvironmentVariables("HOME") = Home(job)
         If Directory.Exists(Home(job)) Then Directory.Delete(Home(job), True)
         Directory.CreateDirectory(Home(job) & "/Desktop")
+        ' Mono's trust of the stand-in server's CA lives in the user's ~/.config/.mono.
+        Directory.CreateDirectory(Home(job) & "/.config")
+        Process.Start("ln", "-s """ & Environment.GetEnvironmentVariable("HOME") & "/.config/.mono"" """ & Home(job) & "/.config/.mono""").WaitForExit()
+        ' The output goes to a file, since a program that the job starts may hold it open.
+        Dim output = Home(job) & "/output"
+        Dim start As New ProcessStartInfo("sh", "-c 'exec mono """ & TestsExe & """ " & job & " > """ & output & """'") With {.UseShellExecute = False}
+        start.EnvironmentVariables("HOME") = Home(job)
         Using running = Process.Start(start)
-            Dim output = running.StandardOutput.ReadToEnd()
             running.WaitForExit()
-            Return output
         End Using
+        Return File.ReadAllText(output)
     End Function
 
     Public Function Home(job As String) As String
