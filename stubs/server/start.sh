@@ -22,7 +22,9 @@ cert-sync --quiet --user ca.pem
 dotnet build "$root/src/App.vbproj" -v q -nologo >/dev/null
 cp "$root/src/bin/Debug/net48/DiscordCacheViewer.exe" "$here/files/DiscordCacheViewer.exe"
 cp "$root/src/bin/Debug/net48/DiscordCacheViewer.exe" "$here/files/DiscordCacheViewerUpdater.exe"
-pkill -f "$here/serve.py" || true
+# One server at a time holds the port, whichever checkout started it.
+pkill -f "serve.py server.pem server.key" || true
+sleep 0.5
 nohup python3 "$here/serve.py" server.pem server.key > "$here/tls/serve.log" 2>&1 &
 for _ in $(seq 50); do
     curl -sf --cacert ca.pem "https://$(echo $hosts | cut -d' ' -f1)/master/version.txt" >/dev/null && exit 0
