@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Namespace DiscordCacheViewer.Tests
 ''' <summary>Form1's jobs on the sample cache. No host resolves here, so each feature switch falls
 ''' back to running its action.</summary>
@@ -23,18 +21,7 @@ Public Class MainWindowTests
     Public Sub SaveCopiesTheEntryToTheChosenNameAsPng()
         Shown()
         Dim target = Path.Combine(Path.GetTempPath(), "saved" & Guid.NewGuid().ToString("N"))
-        Dim dialog = Form1.SaveFileDialog1, flags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim name = CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick,
-            Sub()
-                If name.Visible Then
-                    timer.Stop()
-                    name.Text = target
-                    CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
-                End If
-            End Sub
-        timer.Start()
+        SaveAs(target)
         Dim texts = Answer(Sub() Form1.ToolStripButton7.PerformClick())
         Assert.Equal({"Saved!"}, texts)
         ' Mono's dialog adds the filter's ".png" to the typed name before the handler adds its own.

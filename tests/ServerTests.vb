@@ -56,6 +56,7 @@ Public Class ServerTests
         Answer(Sub() Form1.Show())
         Form1.ListBox1.SelectedItem = "img1"
         File.WriteAllText(Roaming & "Discord/Cache/data_1", "text")
+        Dim dialog = SaveAs(Nothing)
         Dim texts = Answer(
             Sub()
                 For Each button In {Form1.ToolStripButton2, Form1.ToolStripButton3, Form1.ToolStripButton4, Form1.ToolStripButton6, Form1.ToolStripButton7, Form1.ToolStripButton8, Form1.ToolStripButton9, Form1.ToolStripButton11}
@@ -65,6 +66,8 @@ Public Class ServerTests
         Assert.Equal(features.Select(Function(f) "The " & f & " feature is turned off for now."), texts)
         Assert.Equal({"data_0", "img1"}, Listed().OrderBy(Function(n) n))
         Assert.False(about.Visible OrElse updater.Visible OrElse changelog.Visible)
+        Assert.True(dialog.Enabled, "the save dialog opened")
+        dialog.Dispose()
     End Sub
 
     <Fact>
@@ -81,7 +84,7 @@ Public Class ServerTests
     Public Sub UpdateWindowComparesTheVersionsAndKeepsTheLaunchCheckSetting()
         Sample()
         Answer(Sub() Form1.Show())
-        Form1.ToolStripButton6.PerformClick()
+        Assert.Empty(Answer(Sub() Form1.ToolStripButton6.PerformClick()))
         Assert.Equal({"1.0.0", "1.0.0", "No updates ready."}, {updater.Label3.Text, updater.Label5.Text, updater.Label6.Text})
         Assert.False(updater.Button2.Enabled)
         Serve("version.txt", "9.9.9")
@@ -138,7 +141,7 @@ Public Class ServerTests
     Public Sub ChangelogListsTheVersionsAndShowsTheSelectedLog()
         Sample()
         Answer(Sub() Form1.Show())
-        Form1.ToolStripButton9.PerformClick()
+        Assert.Empty(Answer(Sub() Form1.ToolStripButton9.PerformClick()))
         Assert.Equal({"1.0.0", "0.9.0"}, changelog.ListBox1.Items.Cast(Of String))
         changelog.ListBox1.SelectedItem = "1.0.0"
         Assert.Equal(File.ReadAllText(served & "changelog/1.0.0/log"), changelog.RichTextBox1.Text)
@@ -151,7 +154,7 @@ Public Class ServerTests
     <Fact>
     Public Sub ViewImagesShowsTheSelectedImageUntilItsWindowCloses()
         Sample()
-        changelog.Show()
+        Assert.Empty(Answer(Sub() changelog.Show()))
         changelog.ListBox1.SelectedItem = "1.0.0"
         changelog.ToolStripButton1.PerformClick()
         Assert.Equal({"screenshot.png"}, changelogimages.ListBox1.Items.Cast(Of String))
@@ -168,7 +171,7 @@ Public Class ServerTests
     <Fact>
     Public Sub AVersionWithNoLogSaysSoAndHidesTheToolbar()
         Sample()
-        changelog.Show()
+        Assert.Empty(Answer(Sub() changelog.Show()))
         changelog.ListBox1.SelectedItem = "1.0.0"
         changelog.ListBox1.Items.Add("0.1.0")
         Dim texts = Answer(Sub() changelog.ListBox1.SelectedItem = "0.1.0")

@@ -34,7 +34,7 @@ Public Module Ui
     End Sub
 
     ''' <summary>Runs action and answers each message box it opens with the next of replies ("OK"
-    ''' once they run out); returns the texts of the boxes.</summary>
+    ''' once they run out; a box with no such button is closed); returns the texts of the boxes.</summary>
     Public Function Answer(action As Action, ParamArray replies As String()) As List(Of String)
         Dim seen As New List(Of String)
         Dim timer As New Timer With {.Interval = 50}
@@ -46,7 +46,8 @@ Public Module Ui
                     Console.WriteLine(seen.Last())
                     Dim reply = If(seen.Count <= replies.Length, replies(seen.Count - 1), "OK")
                     Dim buttons = CType(box.GetType().GetField("buttons", flags).GetValue(box), Button())
-                    buttons.First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = reply).PerformClick()
+                    Dim button = buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = reply)
+                    If button Is Nothing Then box.Close() Else button.PerformClick()
                 Next
             End Sub
         timer.Start()
@@ -99,6 +100,23 @@ Public Module Ui
         File.Copy("/bin/sleep", discord, True)
         RunningDiscord = Process.Start(discord, "30")
         Threading.Thread.Sleep(300)
+    End Function
+
+    ''' <summary>Answers Form1's save dialog when it opens: saves as name, or cancels when name is
+    ''' Nothing. The timer stops once it has answered.</summary>
+    Public Function SaveAs(name As String) As Timer
+        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance, dialog = My.Forms.Form1.SaveFileDialog1
+        Dim box = CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                If Not box.Visible Then Return
+                timer.Stop()
+                If name IsNot Nothing Then box.Text = name
+                CType(GetType(FileDialog).GetField(If(name Is Nothing, "cancelButton", "openSaveButton"), flags).GetValue(dialog), Button).PerformClick()
+            End Sub
+        timer.Start()
+        Return timer
     End Function
 
     ''' <summary>The names Form1's list shows.</summary>
