@@ -50,7 +50,7 @@ Public Class AutoClearTests
     <Fact>
     Public Sub ClearNowEmptiesTheCacheUnlessDiscordRuns()
         Sample()
-        Dim cache = DriveQ(windows:=False) & "/Q:/Users/" & Environment.UserName & "/AppData/Roaming/Discord/Cache"
+        Dim cache = DriveQ(windows:=False)
         My.Settings.Letter = "Q"
         My.Settings.notifclearsuc = 1
         My.Settings.acskipopennot = 1

@@ -1,11 +1,12 @@
 Namespace DiscordCacheViewer.Tests
-''' <summary>Form1's jobs on the sample cache. No host resolves here, so each feature switch falls
-''' back to running its action.</summary>
+''' <summary>Form1's jobs on the sample cache. Each feature switch runs its action, whether the
+''' stand-in server answers "1" or no server answers.</summary>
 Public Class MainWindowTests
-    Private Function Shown(Optional entry As String = "img1") As List(Of String)
+    ''' <summary>Form1 on the sample cache with img1 previewed; returns the messages shown.</summary>
+    Private Function Shown() As List(Of String)
         Sample()
         Answer(Sub() Form1.Show())
-        Return Answer(Sub() Form1.ListBox1.SelectedItem = entry)
+        Return Answer(Sub() Form1.ListBox1.SelectedItem = "img1")
     End Function
 
     <Fact>

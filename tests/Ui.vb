@@ -61,15 +61,17 @@ Public Module Ui
 
     ''' <summary>Makes folder the working directory with a drive Q in it, as Mono reads "Q:\..."
     ''' and "Q:/...": Q:/Users/(user)/AppData/Roaming/Discord/Cache holds data_0, and Q:/users
-    ''' links to Q:/Users. With windows, a folder named "Q:\Windows\System32\" is there too.</summary>
+    ''' links to Q:/Users. With windows, a folder named "Q:\Windows\System32\" is there too.
+    ''' Returns that Cache folder.</summary>
     Public Function DriveQ(windows As Boolean) As String
         Dim folder = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder & "/Q:/Users/" & Environment.UserName & "/AppData/Roaming/Discord/Cache")
-        File.WriteAllText(folder & "/Q:/Users/" & Environment.UserName & "/AppData/Roaming/Discord/Cache/data_0", "text")
+        Dim cache = folder & "/Q:/Users/" & Environment.UserName & "/AppData/Roaming/Discord/Cache"
+        Directory.CreateDirectory(cache)
+        File.WriteAllText(cache & "/data_0", "text")
         Process.Start("ln", "-s Users """ & folder & "/Q:/users""").WaitForExit()
         Environment.CurrentDirectory = folder
         If windows Then Process.Start("mkdir", "-p 'Q:\Windows\System32\'").WaitForExit()
-        Return folder
+        Return cache
     End Function
 
     ''' <summary>Runs job of Jobs as a process of its own, with HOME at Home(job), new, and
