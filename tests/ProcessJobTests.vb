@@ -32,5 +32,28 @@ Public Class ProcessJobTests
         Assert.False(File.Exists(marker))
         Assert.Equal({"No action taken, Discord Cache Viewer is not a startup program"}, Answer(Sub() StartupToggleForm.Button2.PerformClick()))
     End Sub
+
+    <Fact>
+    Public Sub TheExeAloneInAnEmptyFolderStartsAndRemovesTheStartupCopy()
+        Dim startup = "/discordcacheviewer.exe", marker = Path.Combine(Path.GetTempPath(), "dcvdoremstart")
+        Dim folder = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        File.Copy(Path.GetDirectoryName(TestsExe).Replace("/tests/bin/", "/src/bin/") & "/DiscordCacheViewer.exe", folder & "/DiscordCacheViewer.exe")
+        File.WriteAllText(startup, "copy")
+        File.WriteAllText(marker, "Do Remove Startup Item")
+        Dim start As New ProcessStartInfo("mono", """" & folder & "/DiscordCacheViewer.exe""") With {.UseShellExecute = False}
+        start.EnvironmentVariables("HOME") = Home("alone")
+        Using running = Process.Start(start)
+            Dim waited = Stopwatch.StartNew()
+            While (File.Exists(startup) OrElse File.Exists(marker)) AndAlso Not running.HasExited AndAlso waited.ElapsedMilliseconds < 20000
+                Threading.Thread.Sleep(100)
+            End While
+            Dim started = Not running.HasExited
+            If started Then running.Kill()
+            Assert.True(started)
+        End Using
+        Assert.False(File.Exists(startup))
+        Assert.False(File.Exists(marker))
+    End Sub
 End Class
 End Namespace
