@@ -1,6 +1,10 @@
 Namespace DiscordCacheViewer.Tests
 ''' <summary>Jobs that end the program, each run as a process of its own (Jobs).</summary>
 Public Class ProcessJobTests
+    ''' <summary>The Startup copy (the all-users Startup folder is "" here) and the marker that
+    ''' asks the next start to remove it.</summary>
+    Private ReadOnly startup As String = "/discordcacheviewer.exe", marker As String = Path.Combine(Path.GetTempPath(), "dcvdoremstart")
+
     <Theory>
     <InlineData("exit", "")>
     <InlineData("drive-setup-closed", "This step of setup is required. Exiting. To setup later, just launch DiscordCacheViewer.")>
@@ -12,7 +16,6 @@ Public Class ProcessJobTests
 
     <Fact>
     Public Sub StartWithWindowsCopiesTheProgramToStartupAndBackOnTheNextStart()
-        Dim startup = "/discordcacheviewer.exe", marker = Path.Combine(Path.GetTempPath(), "dcvdoremstart")
         File.Delete(startup)
         ' The copy that each job starts prints to the same output, and "still running" is never said.
         Dim output = RunJob("start-with-windows")
@@ -35,7 +38,6 @@ Public Class ProcessJobTests
 
     <Fact>
     Public Sub TheExeAloneInAnEmptyFolderStartsAndRemovesTheStartupCopy()
-        Dim startup = "/discordcacheviewer.exe", marker = Path.Combine(Path.GetTempPath(), "dcvdoremstart")
         Dim folder = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         File.Copy(Path.GetDirectoryName(TestsExe).Replace("/tests/bin/", "/src/bin/") & "/DiscordCacheViewer.exe", folder & "/DiscordCacheViewer.exe")
