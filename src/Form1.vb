@@ -416,12 +416,12 @@ Public Class Form1
             sOutput = sr.ReadToEnd
             Dim cver As String
             cver = Application.ProductVersion
-            ' Any occurrence of the running ProductVersion anywhere in the fetched text counts as
-            ' up to date, so text around the number does not matter.
-            If sOutput.Contains(cver) Then
+            ' Compared as versions, so 1.10 is newer than 1.9 and a line break after the number
+            ' does not matter.
+            If New Version(sOutput) = New Version(cver) Then
 
             Else
-                If sOutput < cver Then
+                If New Version(sOutput) < New Version(cver) Then
                     MsgBox("Update check failure. The current version number Is higher than the latest version.")
                 Else
                     Dim response3 As Integer

@@ -14,14 +14,14 @@ Public Class updater
             Dim currentver As String = Application.ProductVersion()
             Label3.Text = currentver.ToString
             Label5.Text = ver.ToString
-            If ver.Contains(currentver) Then
+            If New Version(ver) = New Version(currentver) Then
                 Label6.Text = "No updates ready."
                 Button2.Enabled = False
             Else
                 Label6.Text = "Update ready!"
                 Button2.Enabled = True
             End If
-            If currentver > ver Then
+            If New Version(currentver) > New Version(ver) Then
                 Button2.Enabled = False
                 MsgBox("Oh no, your version of this software is higher than reported by Github. Try re-downloading this software.")
                 Label6.Text = "Error: Higher Version Number"

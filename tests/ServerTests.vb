@@ -21,12 +21,13 @@ Public Class ServerTests
 
     <Fact>
     Public Sub LaunchCheckOffersANewerVersionAndCanBeTurnedOff()
-        Serve("version.txt", "9.9.9")
+        ' A newer build that holds the running version in its number.
+        Serve("version.txt", "1.0.0.1")
         Sample()
         My.Settings.autocheckupdates = 1
         Assert.Equal({"A New version Is ready to be downloaded, ready to download?"}, Answer(Sub() Form1.Show(), "Yes"))
         Assert.True(updatepopupcheck.Visible)
-        Assert.Equal({"1.0.0", "9.9.9"}, {updatepopupcheck.Label3.Text, updatepopupcheck.Label5.Text})
+        Assert.Equal({"1.0.0", "1.0.0.1"}, {updatepopupcheck.Label3.Text, updatepopupcheck.Label5.Text})
         Sample()
         My.Settings.autocheckupdates = 1
         Dim texts = Answer(Sub() Form1.Show(), "No", "Yes")
@@ -87,9 +88,9 @@ Public Class ServerTests
         Assert.Empty(Answer(Sub() Form1.ToolStripButton6.PerformClick()))
         Assert.Equal({"1.0.0", "1.0.0", "No updates ready."}, {updater.Label3.Text, updater.Label5.Text, updater.Label6.Text})
         Assert.False(updater.Button2.Enabled)
-        Serve("version.txt", "9.9.9")
+        Serve("version.txt", "1.0.0.1")
         updater.Button1.PerformClick()
-        Assert.Equal({"9.9.9", "Update ready!"}, {updater.Label5.Text, updater.Label6.Text})
+        Assert.Equal({"1.0.0.1", "Update ready!"}, {updater.Label5.Text, updater.Label6.Text})
         Assert.True(updater.Button2.Enabled)
         Serve("version.txt", "0.1.0")
         Assert.Equal({"Oh no, your version of this software is higher than reported by Github. Try re-downloading this software."}, Answer(Sub() updater.Button1.PerformClick()))
