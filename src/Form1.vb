@@ -277,12 +277,10 @@ Public Class Form1
     End Sub
     ''' <summary>
     ''' Deletes the selected entry from the stable cache folder only, whatever build switches are
-    ''' on. Letter is joined here without the ":" that other paths add.
+    ''' on.
     ''' </summary>
     Public Sub delcurrent()
-        ' Requires a shown image. With none, Image is Nothing and this line throws before the Try,
-        ' so nothing is removed.
-        image.Image.Dispose()
+        If image.Image IsNot Nothing Then image.Image.Dispose()
         image.Image = Nothing
         Try
             Dim user As String = System.Windows.Forms.SystemInformation.UserName
@@ -292,7 +290,7 @@ Public Class Form1
             ' The entry leaves the list before the file is deleted. A failed delete still drops
             ' the name from the list until refreshlist runs again.
             ListBox1.Items.Remove(FName)
-            Dim path As String = My.Settings.Letter & "\users\" & user & "\AppData\Roaming\Discord\Cache\"
+            Dim path As String = If(My.Settings.Letter = String.Empty, "", My.Settings.Letter & ":") & "\users\" & user & "\AppData\Roaming\Discord\Cache\"
             My.Computer.FileSystem.DeleteFile(path & FName)
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -52,6 +52,13 @@ Public Class MainWindowTests
         Assert.Empty(Answer(Sub() Form1.ToolStripButton11.PerformClick()))
         Assert.Equal({"data_0"}, Listed())
         Assert.False(File.Exists(Roaming & "Discord/Cache/img1"))
+        ' With no preview shown, and from the drive that the letter names.
+        Dim cache = DriveQ(windows:=False)
+        My.Settings.Letter = "Q"
+        Form1.refreshlist()
+        Answer(Sub() Form1.ListBox1.SelectedItem = "data_0")
+        Assert.Empty(Answer(Sub() Form1.ToolStripButton11.PerformClick()))
+        Assert.Empty(Directory.GetFiles(cache))
     End Sub
 
     <Fact>
