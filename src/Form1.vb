@@ -1020,7 +1020,6 @@ Public Class Form1
                 SaveFileDialog1.Dispose()
                 MsgBox("Saved!")
             End If
-            MsgBox("Saved!")
         End If
         If My.Settings.dcanary = 1 Then
             Dim selectedfile As String = SaveFileDialog1.FileName()

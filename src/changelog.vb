@@ -92,13 +92,15 @@ Public Class changelog
 
         Catch errr As Exception
             ' SelectedItem is Nothing when no entry is selected. ToString then throws, and that
-            ' case only writes a log line. Messages not matched here show nothing.
+            ' case only writes a log line. Messages not matched here are shown as they are.
             If errr.Message = "Object reference not set to an instance of an object." Then
                 conlogs.TextBox1.AppendText("User clicked on inside the listbox, but not on anything listed. (Object returned nothing!)" + Environment.NewLine)
             ElseIf errr.Message = "The remote server returned an error: (404) Not Found." Then
                 MsgBox("Hmm, there does not seem to be any log file for this entry.  Please try again in a few minutes. After a few minute and this still is happening, please contact (Fentatra#2569) on Discord")
             ElseIf errr.Message = "The remote name could not be resolved: 'raw.githubusercontent.com'" Then
                 MsgBox("Unable to connect to Github. Check you're connection and try again.")
+            Else
+                MsgBox(errr.Message)
             End If
 
         End Try
