@@ -3,17 +3,11 @@ Imports System.ComponentModel
 Namespace DiscordCacheViewer
 Public Class clearhandler
     Sub doclear()
-        If My.Settings.dcstable = 1.0 Then
+        If My.Settings.dcstable = 1 Then
             Try
-                Dim Proc() As Process
-                Proc = Process.GetProcessesByName("Discord")
-
-
-
-
-                Dim proccount = Proc.Count
-                If proccount > 0 Then
-                    If My.Settings.acskipopennot = 1.0 Then
+                Dim procs = Process.GetProcessesByName("Discord")
+                If procs.Count > 0 Then
+                    If My.Settings.acskipopennot = 1 Then
                         NotifyIcon1.BalloonTipTitle = "Discord Cache Viewer"
                         NotifyIcon1.BalloonTipText = "Clearing was skipped because Discord is open."
                         NotifyIcon1.ShowBalloonTip(90000)
@@ -38,7 +32,7 @@ Public Class clearhandler
                         IO.Directory.Delete(discordpath & "Cache", True)
                         My.Computer.FileSystem.CreateDirectory(discordpath & "Cache")
                         Form1.refreshlist()
-                        If My.Settings.notifclearsuc = 1.0 Then
+                        If My.Settings.notifclearsuc = 1 Then
                             NotifyIcon1.BalloonTipTitle = "Discord Cache Viewer"
                             NotifyIcon1.BalloonTipText = "Discord Cache has been cleared."
                             Form1.refreshlist()
@@ -48,7 +42,7 @@ Public Class clearhandler
                 End If
 
             Catch ex As Exception
-                If My.Settings.acskiperror = 1.0 Then
+                If My.Settings.acskiperror = 1 Then
                     NotifyIcon1.BalloonTipTitle = "Discord Cache Viewer"
                     NotifyIcon1.BalloonTipText = "An Error Occured when clearing:  " + ex.Message
                     NotifyIcon1.ShowBalloonTip(90000)
@@ -56,13 +50,11 @@ Public Class clearhandler
             End Try
         End If
 
-        If My.Settings.dcptb = 1.0 Then
+        If My.Settings.dcptb = 1 Then
             Try
-                Dim Proc() As Process
-                Proc = Process.GetProcessesByName("DiscordPTB")
-                Dim proccount = Proc.Count
-                If proccount > 0 Then
-                    If My.Settings.acskipopennot = 1.0 Then
+                Dim procs = Process.GetProcessesByName("DiscordPTB")
+                If procs.Count > 0 Then
+                    If My.Settings.acskipopennot = 1 Then
                         NotifyIcon1.BalloonTipTitle = "Discord Cache Viewer"
                         NotifyIcon1.BalloonTipText = "Clearing was skipped because Discord PTB is open."
                         NotifyIcon1.ShowBalloonTip(90000)
@@ -85,7 +77,7 @@ Public Class clearhandler
                         IO.Directory.Delete(discordpath & "Cache", True)
                         My.Computer.FileSystem.CreateDirectory(discordpath & "Cache")
                         Form1.refreshlist()
-                        If My.Settings.notifclearsuc = 1.0 Then
+                        If My.Settings.notifclearsuc = 1 Then
                             NotifyIcon1.BalloonTipTitle = "Discord Cache Viewer"
                             NotifyIcon1.BalloonTipText = "Discord PTB Cache has been cleared."
                             Form1.refreshlist()
@@ -94,24 +86,22 @@ Public Class clearhandler
                     End If
 
                 End If
-            Catch w As Exception
-                If My.Settings.acskiperror = 1.0 Then
+            Catch ex As Exception
+                If My.Settings.acskiperror = 1 Then
                     NotifyIcon1.BalloonTipTitle = "Discord Cache Viewer"
-                    NotifyIcon1.BalloonTipText = "An Error Occured when clearing:  " + w.Message
+                    NotifyIcon1.BalloonTipText = "An Error Occured when clearing:  " + ex.Message
                     Form1.refreshlist()
                     NotifyIcon1.ShowBalloonTip(90000)
                 End If
             End Try
         End If
 
-        If My.Settings.dcanary = 1.0 Then
+        If My.Settings.dcanary = 1 Then
             Try
-                Dim Proc() As Process
-                Proc = Process.GetProcessesByName("DiscordCanary")
-                Dim proccount = Proc.Count
+                Dim procs = Process.GetProcessesByName("DiscordCanary")
 
-                If proccount > 0 Then
-                    If My.Settings.acskipopennot = 1.0 Then
+                If procs.Count > 0 Then
+                    If My.Settings.acskipopennot = 1 Then
                         NotifyIcon1.BalloonTipTitle = "Discord Cache Viewer"
                         NotifyIcon1.BalloonTipText = "Clearing was skipped because Discord Canary is open."
                         NotifyIcon1.ShowBalloonTip(90000)
@@ -134,7 +124,7 @@ Public Class clearhandler
                         IO.Directory.Delete(discordpath & "Cache", True)
                         My.Computer.FileSystem.CreateDirectory(discordpath & "Cache")
                         Form1.refreshlist()
-                        If My.Settings.notifclearsuc = 1.0 Then
+                        If My.Settings.notifclearsuc = 1 Then
                             NotifyIcon1.BalloonTipTitle = "Discord Cache Viewer"
                             NotifyIcon1.BalloonTipText = "Discord Canary Cache has been cleared."
                             Form1.refreshlist()
@@ -143,10 +133,10 @@ Public Class clearhandler
                     End If
 
                 End If
-            Catch ad As Exception
-                If My.Settings.acskiperror = 1.0 Then
+            Catch ex As Exception
+                If My.Settings.acskiperror = 1 Then
                     NotifyIcon1.BalloonTipTitle = "Discord Cache Viewer"
-                    NotifyIcon1.BalloonTipText = "An Error Occured when clearing:  " + ad.Message
+                    NotifyIcon1.BalloonTipText = "An Error Occured when clearing:  " + ex.Message
                     Form1.refreshlist()
                     NotifyIcon1.ShowBalloonTip(90000)
                 End If

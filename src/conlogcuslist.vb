@@ -15,7 +15,7 @@ Public Class conlogcuslist
     End Sub
 
     Private Sub Conlogcuslist_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If My.Settings.isdeveloper = 1.0 Then
+        If My.Settings.isdeveloper = 1 Then
 
         Else
             Me.Close()

@@ -12,7 +12,7 @@ Public Class conlogcuslistlogs
     End Sub
 
     Private Sub Conlogcuslistlogs_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If My.Settings.isdeveloper = 1.0 Then
+        If My.Settings.isdeveloper = 1 Then
 
         Else
             Me.Close()
