@@ -6,7 +6,6 @@ Public Class StartupToggleForm
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         Dim startupstring = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) & "\"
-        Dim startupstringusers As String = My.Settings.Letter & "\users\" & SystemInformation.UserName & "\appdata\roaming\microsoft\Windows\Start Menu\Programs\Startup" & "\"
         Dim currentpath As String = My.Application.Info.DirectoryPath
         Dim exfilename As String = Path.GetFileNameWithoutExtension(Application.ExecutablePath)
         Dim exlocation = currentpath & "\" & exfilename & ".exe"
@@ -34,10 +33,6 @@ Public Class StartupToggleForm
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
 
         Dim startupstring = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) & "\"
-        Dim startupstringusers As String = My.Settings.Letter & "\users\" & SystemInformation.UserName & "\appdata\roaming\microsoft\Windows\Start Menu\Programs\Startup" & "\"
-        Dim currentpath As String = My.Application.Info.DirectoryPath
-        Dim exfilename As String = Path.GetFileNameWithoutExtension(Application.ExecutablePath)
-        Dim exlocation = currentpath & "\" & exfilename & ".exe"
 
         Dim sb As New StringBuilder
 
@@ -73,7 +68,7 @@ Public Class StartupToggleForm
 
     End Sub
 
-    Private Sub Sww_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub StartupToggleForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
 End Class

@@ -5,8 +5,6 @@ Public Class updatepopupcheck
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim currentpath As String = My.Application.Info.DirectoryPath & "\"
-        Dim startupstringusers As String = My.Settings.Letter & "\Users\" & SystemInformation.UserName & "\Appdata\Roaming\Microsoft\Windows\Start Menu\Programs\Startup" & "\"
         Dim temppath As String = My.Computer.FileSystem.SpecialDirectories.Temp
         Dim updateurl As String = "https://raw.downloads.example/discordcacheviewer/master/DiscordCacheViewer.exe"
         Dim startuploc As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
@@ -34,9 +32,9 @@ Public Class updatepopupcheck
 
         If My.Computer.FileSystem.FileExists(startupstring & "discordcacheviewer.exe") Then
             Try
-                Dim updatertasteurl As String = "https://raw.downloads.example/discordcacheviewer/master/DiscordCacheViewerUpdater.exe"
+                Dim updaterurl As String = "https://raw.downloads.example/discordcacheviewer/master/DiscordCacheViewerUpdater.exe"
                 My.Computer.Network.DownloadFile(updateurl, temppath & "\dcvtemp.exe")
-                My.Computer.Network.DownloadFile(updatertasteurl, temppath & "\dcvupdater.exe")
+                My.Computer.Network.DownloadFile(updaterurl, temppath & "\dcvupdater.exe")
                 Process.Start(temppath & "\dcvupdater.exe")
                 Process.GetCurrentProcess().Kill()
             Catch ex As Exception

@@ -10,10 +10,10 @@ Public Class updater
             Dim oHttpWebRequest As HttpWebRequest = WebRequest.Create("https://raw.githubusercontent.com/PeldaVia/discordcacheviewer/master/version.txt")
             Dim oHttpWebResponse As HttpWebResponse = oHttpWebRequest.GetResponse
             Dim sr As New StreamReader(oHttpWebResponse.GetResponseStream)
-            Dim ver As String = (sr.ReadToEnd)
+            Dim ver As String = sr.ReadToEnd
             Dim currentver As String = Application.ProductVersion()
-            Label3.Text = currentver.ToString
-            Label5.Text = ver.ToString
+            Label3.Text = currentver
+            Label5.Text = ver
             If New Version(ver) = New Version(currentver) Then
                 Label6.Text = "No updates ready."
                 Button2.Enabled = False
@@ -34,7 +34,7 @@ Public Class updater
             Me.Close()
         End Try
     End Sub
-    Private Sub manupdater_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub updater_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Button2.Enabled = False
         checkforupdates()
         Label3.Text = Application.ProductVersion()
@@ -50,14 +50,10 @@ Public Class updater
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim nullstr As String = My.Application.Info.DirectoryPath + "\"
-
-
-        Dim fpath1 As String = My.Settings.Letter + "\Users\" + SystemInformation.UserName + "\Appdata\Roaming\Microsoft\Windows\Start Menu\Programs\Startup\"
         Dim tempdir As String = My.Computer.FileSystem.SpecialDirectories.Temp
         Dim updatelink As String = "https://raw.githubusercontent.com/PeldaVia/discordcacheviewer/master/DiscordCacheViewer.exe"
-        Dim fpath2 As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
-        Dim filepath2 As String = fpath2 + "\"
+        Dim startuploc As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
+        Dim startupstring As String = startuploc + "\"
 
         Try
             Try
@@ -79,7 +75,7 @@ Public Class updater
         If My.Settings.Letter = String.Empty Then
             Me.WebBrowser1.Navigate("https://github.com/PeldaVia/discordcacheviewer/blob/master/DiscordCacheViewer.exe?raw=true")
         Else
-            If My.Computer.FileSystem.FileExists(filepath2 + "discordcacheviewer.exe") = True Then
+            If My.Computer.FileSystem.FileExists(startupstring + "discordcacheviewer.exe") = True Then
                 Try
                     Dim updaterurl As String = "https://raw.githubusercontent.com/PeldaVia/discordcacheviewer/master/DiscordCacheViewerUpdater.exe"
                     My.Computer.Network.DownloadFile(updatelink, tempdir + "\dcvtemp.exe")
@@ -101,7 +97,7 @@ Public Class updater
         MsgBox("Forces the software to say a update is avalable.")
     End Sub
 
-    Private Sub Button3_Click_1(sender As Object, e As EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Button2.Enabled = True
         Label6.Text = "Overided - Download Ready!"
     End Sub
