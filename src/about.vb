@@ -4,8 +4,7 @@ Namespace DiscordCacheViewer
 Public NotInheritable Class about
     Private Sub about_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Replaces the designer's "NULL" placeholder with the running assembly's product version.
-        Dim relver As String = Application.ProductVersion
-        Label4.Text = relver
+        Label4.Text = Application.ProductVersion
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked

@@ -33,20 +33,20 @@ Public Class changelog
             conlogs.TextBox1.AppendText("Done" + Environment.NewLine)
             conlogs.TextBox1.AppendText("Waiting for user input" + Environment.NewLine)
 
-        Catch err As Exception
+        Catch ex As Exception
             ' Errors are matched by their exact message text. A connection failure closes the
             ' window, and any other error leaves it open with whatever was loaded.
-            If err.Message = "Unable to connect to the remote server" Then
+            If ex.Message = "Unable to connect to the remote server" Then
                 MsgBox("Unable to connect to Github, do you have a internet connection?")
                 Me.Close()
 
-            ElseIf err.Message = "The remote name could not be resolved: 'raw.githubusercontent.com'" Then
+            ElseIf ex.Message = "The remote name could not be resolved: 'raw.githubusercontent.com'" Then
                 MsgBox("Unable to connect to Github, do you have a internet connection?")
                 Me.Close()
 
             Else
-                MsgBox(err.Message)
-                conlogs.TextBox1.AppendText(err.Message + Environment.NewLine)
+                MsgBox(ex.Message)
+                conlogs.TextBox1.AppendText(ex.Message + Environment.NewLine)
             End If
 
         End Try
@@ -67,14 +67,14 @@ Public Class changelog
 
             conlogs.TextBox1.AppendText("Preparing to fetch log for version " + ListBox1.SelectedItem.ToString + Environment.NewLine)
 
-            Dim targetlog As String = "https://raw.githubusercontent.com/PeldaVia/discordcacheviewer/master/changelog/"
-            Dim targetloge As String = targetlog + ListBox1.SelectedItem.ToString + "/log"
+            Dim targetchangelog As String = "https://raw.githubusercontent.com/PeldaVia/discordcacheviewer/master/changelog/"
+            Dim targetlog As String = targetchangelog + ListBox1.SelectedItem.ToString + "/log"
             ' This is the same file that Load deletes as "/dclog". It is removed again after
             ' reading, so the next selection can download it.
             Dim savedlog As String = My.Computer.FileSystem.SpecialDirectories.Temp + "\dclog"
             conlogs.TextBox1.AppendText("Done" + Environment.NewLine)
             conlogs.TextBox1.AppendText("Downloading log..." + Environment.NewLine)
-            My.Computer.Network.DownloadFile(targetloge, savedlog)
+            My.Computer.Network.DownloadFile(targetlog, savedlog)
             conlogs.TextBox1.AppendText("Done" + Environment.NewLine)
             RichTextBox1.Clear()
             conlogs.TextBox1.AppendText("Cleared current list for a new list" + Environment.NewLine)
@@ -90,17 +90,17 @@ Public Class changelog
                 conlogs.TextBox1.AppendText("Error: " + ex.Message + Environment.NewLine)
             End Try
 
-        Catch errr As Exception
+        Catch ex As Exception
             ' SelectedItem is Nothing when no entry is selected. ToString then throws, and that
             ' case only writes a log line. Messages not matched here are shown as they are.
-            If errr.Message = "Object reference not set to an instance of an object." Then
+            If ex.Message = "Object reference not set to an instance of an object." Then
                 conlogs.TextBox1.AppendText("User clicked on inside the listbox, but not on anything listed. (Object returned nothing!)" + Environment.NewLine)
-            ElseIf errr.Message = "The remote server returned an error: (404) Not Found." Then
+            ElseIf ex.Message = "The remote server returned an error: (404) Not Found." Then
                 MsgBox("Hmm, there does not seem to be any log file for this entry.  Please try again in a few minutes. After a few minute and this still is happening, please contact (Fentatra#2569) on Discord")
-            ElseIf errr.Message = "The remote name could not be resolved: 'raw.githubusercontent.com'" Then
+            ElseIf ex.Message = "The remote name could not be resolved: 'raw.githubusercontent.com'" Then
                 MsgBox("Unable to connect to Github. Check you're connection and try again.")
             Else
-                MsgBox(errr.Message)
+                MsgBox(ex.Message)
             End If
 
         End Try
@@ -123,8 +123,8 @@ Public Class changelog
                 RichTextBox1.BringToFront()
             End If
 
-        Catch ex2 As Exception
-            If ex2.Message = "The remote server returned an error: (404) Not Found." Then
+        Catch ex As Exception
+            If ex.Message = "The remote server returned an error: (404) Not Found." Then
                 ToolStrip1.Visible = False
 
             End If
@@ -170,10 +170,10 @@ Public Class changelog
 
             Dim mlines = File.ReadAllLines(savedcimages)
             changelogimages.ListBox1.Items.AddRange(mlines)
-        Catch ex2 As Exception
+        Catch ex As Exception
             ' Only a name-resolution failure closes the image window. Other failures leave it open
             ' with an empty list.
-            If ex2.Message = "The remote name could not be resolved: 'raw.githubusercontent.com'" Then
+            If ex.Message = "The remote name could not be resolved: 'raw.githubusercontent.com'" Then
                 changelogimages.Close()
                 MsgBox("Unable to connect to Github. Check you're connection and try again")
 

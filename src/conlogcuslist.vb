@@ -4,9 +4,8 @@ Public Class conlogcuslist
         Try
 
             changelog.ListBox1.Items.Clear()
-            Dim textbox1t = TextBox1.Text
-            Dim descdesc As String() = IO.File.ReadAllLines(textbox1t)
-            changelog.ListBox1.Items.AddRange(descdesc)
+            Dim versions As String() = IO.File.ReadAllLines(TextBox1.Text)
+            changelog.ListBox1.Items.AddRange(versions)
             Me.Close()
         Catch ex As Exception
             MsgBox(ex.Message)

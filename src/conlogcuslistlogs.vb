@@ -2,9 +2,8 @@ Namespace DiscordCacheViewer
 Public Class conlogcuslistlogs
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Try
-            Dim textbox1t = TextBox1.Text
             changelog.RichTextBox1.Clear()
-            changelog.RichTextBox1.Text = IO.File.ReadAllText(textbox1t)
+            changelog.RichTextBox1.Text = IO.File.ReadAllText(TextBox1.Text)
             Me.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
