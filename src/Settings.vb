@@ -16,7 +16,7 @@ Public Class Settings
             Dim user As String = SystemInformation.UserName
             ' With nothing selected in ListBox1 this throws before any load, and the outer Catch
             ' silently ignores it.
-            Dim images As String = Form1.ListBox1.SelectedItem.ToString()
+            Dim FName As String = Form1.ListBox1.SelectedItem.ToString()
             Try
                 ' With no drive letter the path has no "X:" and starts at "/Users/...", which is
                 ' the root of the current drive.
@@ -24,23 +24,23 @@ Public Class Settings
                     ' Each build flag is checked in turn, so if several are 1 the last load wins,
                     ' with canary over ptb over stable. If none is 1 the image stays as it is.
                     If My.Settings.dcstable = 1 Then
-                        Form1.image.Load("" & My.Settings.Letter & "/Users/" & user & "/AppData/Roaming/Discord/Cache/" & images)
+                        Form1.image.Load(My.Settings.Letter & "/Users/" & user & "/AppData/Roaming/Discord/Cache/" & FName)
                     End If
                     If My.Settings.dcptb = 1 Then
-                        Form1.image.Load("" & My.Settings.Letter & "/Users/" & user & "/AppData/Roaming/discordptb/Cache/" & images)
+                        Form1.image.Load(My.Settings.Letter & "/Users/" & user & "/AppData/Roaming/discordptb/Cache/" & FName)
                     End If
                     If My.Settings.dcanary = 1 Then
-                        Form1.image.Load("" & My.Settings.Letter & "/Users/" & user & "/AppData/Roaming/discordcanary/Cache/" & images)
+                        Form1.image.Load(My.Settings.Letter & "/Users/" & user & "/AppData/Roaming/discordcanary/Cache/" & FName)
                     End If
                 Else
                     If My.Settings.dcstable = 1 Then
-                        Form1.image.Load("" & My.Settings.Letter & ":/Users/" & user & "/AppData/Roaming/Discord/Cache/" & images)
+                        Form1.image.Load(My.Settings.Letter & ":/Users/" & user & "/AppData/Roaming/Discord/Cache/" & FName)
                     End If
                     If My.Settings.dcptb = 1 Then
-                        Form1.image.Load("" & My.Settings.Letter & ":/Users/" & user & "/AppData/Roaming/discordptb/Cache/" & images)
+                        Form1.image.Load(My.Settings.Letter & ":/Users/" & user & "/AppData/Roaming/discordptb/Cache/" & FName)
                     End If
                     If My.Settings.dcanary = 1 Then
-                        Form1.image.Load("" & My.Settings.Letter & ":/Users/" & user & "/AppData/Roaming/discordcanary/Cache/" & images)
+                        Form1.image.Load(My.Settings.Letter & ":/Users/" & user & "/AppData/Roaming/discordcanary/Cache/" & FName)
                     End If
                 End If
             Catch ex As Exception
