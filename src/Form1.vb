@@ -454,16 +454,16 @@ Public Class Form1
         ' Only the value 1 runs the check here, whatever the caller tested before.
         If My.Settings.autocheckupdates = 1 Then
             Try
-                Dim web2 As HttpWebRequest
-                web2 = WebRequest.Create("https://updates.example/discordcacheviewer/master/remsettings/update/allowed")
-                Dim response2 As HttpWebResponse
-                response2 = web2.GetResponse()
-                Dim sr2 As New IO.StreamReader(response2.GetResponseStream)
-                Dim sOutput2 As String
-                sOutput2 = sr2.ReadToEnd
+                Dim web As HttpWebRequest
+                web = WebRequest.Create("https://updates.example/discordcacheviewer/master/remsettings/update/allowed")
+                Dim response As HttpWebResponse
+                response = web.GetResponse()
+                Dim sr As New IO.StreamReader(response.GetResponseStream)
+                Dim sOutput As String
+                sOutput = sr.ReadToEnd
                 ' Only the exact body "1" enables the feature. "1" followed by a line break or a
                 ' space takes the disabled branch and shows the reason.
-                If sOutput2 = "1" Then
+                If sOutput = "1" Then
                     autoupdatercont()
                 Else
                     Dim updatereasonurl As String = "https://updates.example/discordcacheviewer/master/remsettings/update/reason"
